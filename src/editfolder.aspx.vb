@@ -328,7 +328,7 @@ Partial Class hosts_editfolder
         ' A numeric ID is written as a bare number, for example 42. Anything else becomes a
         ' quoted, escaped string literal, so the injected script stays well-formed.
         If Long.TryParse(FolderHostID, NumericFolderHostID) Then
-            FolderHostIDScript = NumericFolderHostID.ToString(Globalization.CultureInfo.InvariantCulture)
+            FolderHostIDScript = NumericFolderHostID.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Else
             FolderHostIDScript = HttpUtility.JavaScriptStringEncode(FolderHostID, True)
         End If

@@ -7,6 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope>
     Public Class hosts_editfolder_aspx
         Inherits Global.hosts_editfolder
+        Implements System.Web.SessionState.IRequiresSessionState
 
         <DebuggerNonUserCode>
         Public Sub New()
