@@ -1,0 +1,20 @@
+CREATE TABLE HostFolders (
+    HostID INTEGER PRIMARY KEY,
+    ParentID INTEGER,
+    HostName TEXT NOT NULL DEFAULT '',
+    Description TEXT NOT NULL DEFAULT '',
+    SiteID INTEGER NOT NULL DEFAULT 0,
+    PropagatePermissions BOOLEAN NOT NULL DEFAULT 0,
+    HostsFilter BOOLEAN NOT NULL DEFAULT 0,
+    HostNameMatch TEXT NOT NULL DEFAULT '',
+    TagMatch TEXT NOT NULL DEFAULT '',
+    HostType TEXT NOT NULL DEFAULT '',
+    OperatingSystem TEXT NOT NULL DEFAULT '',
+    DatabaseServerType TEXT NOT NULL DEFAULT '',
+    Guide TEXT NOT NULL DEFAULT '',
+    TreePath TEXT NOT NULL DEFAULT ''
+);
+CREATE TABLE HostFolderPermissions (HostID INTEGER NOT NULL, UserID TEXT NOT NULL, Permissions TEXT NOT NULL DEFAULT '');
+CREATE TABLE SiteLocations (SiteID INTEGER PRIMARY KEY, SiteLocation TEXT NOT NULL);
+CREATE TABLE HostTypes (HostTypeID INTEGER PRIMARY KEY, HostType TEXT NOT NULL);
+CREATE TABLE OperatingSystems (HostTypeID INTEGER NOT NULL, OperatingSystem TEXT NOT NULL);
