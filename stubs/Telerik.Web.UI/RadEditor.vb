@@ -36,7 +36,7 @@ Namespace Telerik.Web.UI
         Protected Overrides Sub AddAttributesToRender(writer As HtmlTextWriter)
             MyBase.AddAttributesToRender(writer)
             writer.AddAttribute("contenteditable", "true")
-            writer.AddAttribute("oninput", "document.getElementById('" & ClientID & "_Content').value=encodeURIComponent(this.innerHTML);")
+            writer.AddAttribute("oninput", "document.getElementById('" & ClientID & "_Content').value=encodeURIComponent(this.innerHTML.trim());")
             writer.AddStyleAttribute(HtmlTextWriterStyle.Overflow, "auto")
         End Sub
 
