@@ -124,8 +124,9 @@ Namespace Telerik.Web.UI
                 Next
                 Return False
             End If
-            If Posted.Length = 0 OrElse FindItemByValue(Posted(0)) Is Nothing OrElse FindItemByValue(Posted(0)) Is SelectedItem Then Return False
-            SelectedValue = Posted(0)
+            Dim Chosen As RadComboBoxItem = If(Posted.Length = 0, Nothing, FindItemByValue(Posted(0)))
+            If Chosen Is Nothing OrElse Chosen.Selected Then Return False
+            SelectedValue = Chosen.Value
             Return True
         End Function
 
