@@ -62,9 +62,7 @@ Partial Class hosts_editfolder
         Dim HostProperties() As String
         Dim DatabaseProperties() As String
 
-        Dim DatabaseServerTypes As String = ""
-
-        Dim DataTable As New DataTable
+        Dim DataTable As DataTable
         DataTable = Passwordstate.Host.QueryHostFolderProperties(Session("FolderHostID"))
 
         If DataTable.Rows.Count = 0 Then
@@ -184,8 +182,7 @@ Partial Class hosts_editfolder
 
         Dim ComboItem As RadComboBoxItem
         Dim Counter As Integer = 0
-        Dim DataTable As New DataTable
-        Dim StringBuildertext As String = ""
+        Dim DataTable As DataTable
 
         Dim HostTypeFilter() As String = {""}
         DataTable = Passwordstate.HostType.QueryHostTypes(HostTypeFilter)
@@ -223,8 +220,7 @@ Partial Class hosts_editfolder
     Sub QueryOperatingSystems(ByVal HostTypeID As String)
 
         Dim Counter As Integer = 0
-        Dim DataTable As New DataTable
-        Dim StringBuildertext As String = ""
+        Dim DataTable As DataTable
         Dim HostType As String = ""
 
         OperatingSystems.Items.Clear()
