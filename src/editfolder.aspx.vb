@@ -66,7 +66,7 @@ Partial Class hosts_editfolder
         DataTable = Passwordstate.Host.QueryHostFolderProperties(Session("FolderHostID"))
 
         If DataTable.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & MethodBase.GetCurrentMethod().Name.ToString()
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each Row As DataRow In DataTable.Rows
@@ -95,7 +95,7 @@ Partial Class hosts_editfolder
                 HostProperties = Row("OperatingSystem").Split(New Char() {","c})
 
                 For i = 0 To HostProperties.Count - 1
-                    If OperatingSystems.FindItemByValue(HostProperties(i).ToString) IsNot Nothing Then
+                    If OperatingSystems.FindItemByValue(HostProperties(i)) IsNot Nothing Then
                         OperatingSystems.SelectedValue = HostProperties(i)
                         OperatingSystems.SelectedItem.Checked = True
                     End If
@@ -104,7 +104,7 @@ Partial Class hosts_editfolder
                 DatabaseProperties = Row("DatabaseServerType").Split(New Char() {","c})
 
                 For i = 0 To DatabaseProperties.Count - 1
-                    If DatabaseServerType.FindItemByValue(DatabaseProperties(i).ToString) IsNot Nothing Then
+                    If DatabaseServerType.FindItemByValue(DatabaseProperties(i)) IsNot Nothing Then
                         DatabaseServerType.SelectedValue = DatabaseProperties(i)
                         DatabaseServerType.SelectedItem.Checked = True
                     End If
@@ -188,7 +188,7 @@ Partial Class hosts_editfolder
         DataTable = Passwordstate.HostType.QueryHostTypes(HostTypeFilter)
 
         If DataTable.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & MethodBase.GetCurrentMethod().Name.ToString()
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each Row As DataRow In DataTable.Rows
@@ -228,7 +228,7 @@ Partial Class hosts_editfolder
         DataTable = Passwordstate.OperatingSystem.QueryOperatingSystems(HostTypeID, "")
 
         If DataTable.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & MethodBase.GetCurrentMethod().Name.ToString()
+            HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each Row As DataRow In DataTable.Rows
@@ -269,7 +269,7 @@ Partial Class hosts_editfolder
 
         ' With the filter off, the filter text is blanked and both lists stay "", so the stored
         ' filter values are cleared.
-        If HostsFilter.Checked = Convert.ToBoolean("False") Then
+        If HostsFilter.Checked = False Then
             HostNameMatch.Text = ""
             TagMatch.Text = ""
             HostTypes.SelectedItem.Text = ""
@@ -309,8 +309,8 @@ Partial Class hosts_editfolder
 
         ' Permissions are cloned only when propagation goes from off to on. Turning it off, or
         ' leaving it unchanged, clones nothing.
-        If OriginalPropagatePermissions.Text.ToString.ToLower <> PropagatePermissions.Checked.ToString.ToLower Then
-            If PropagatePermissions.Checked = Convert.ToBoolean("True") Then
+        If OriginalPropagatePermissions.Text.ToLower <> PropagatePermissions.Checked.ToString.ToLower Then
+            If PropagatePermissions.Checked = True Then
                 Passwordstate.Host.CloneFolderPermissions(Session("FolderHostID"), True)
             End If
         End If
@@ -329,7 +329,7 @@ Partial Class hosts_editfolder
             FolderHostIDScript = HttpUtility.JavaScriptStringEncode(FolderHostID, True)
         End If
         Dim confirmValue As String = "FolderSaved(" & FolderHostIDScript & ", 'True');"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "CloseWindow", confirmValue.ToString(), True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "CloseWindow", confirmValue, True)
     End Sub
 
     ''' <summary>
