@@ -59,8 +59,8 @@ Partial Class hosts_editfolder
     ''' </summary>
     Sub PopulateFields()
 
-        Dim HostProperties() As String
-        Dim DatabaseProperties() As String
+        Dim StoredOperatingSystems() As String
+        Dim StoredDatabaseServerTypes() As String
 
         Dim DataTable As DataTable
         DataTable = Passwordstate.Host.QueryHostFolderProperties(Session("FolderHostID"))
@@ -92,20 +92,20 @@ Partial Class hosts_editfolder
 
                 ' This reverses the save format. Checked items "A" and "B" are saved as "A,B" and
                 ' split back to both. There is no trimming, so " B" would not match an item.
-                HostProperties = Row("OperatingSystem").Split(New Char() {","c})
+                StoredOperatingSystems = Row("OperatingSystem").Split(New Char() {","c})
 
-                For i = 0 To HostProperties.Count - 1
-                    If OperatingSystems.FindItemByValue(HostProperties(i)) IsNot Nothing Then
-                        OperatingSystems.SelectedValue = HostProperties(i)
+                For i = 0 To StoredOperatingSystems.Count - 1
+                    If OperatingSystems.FindItemByValue(StoredOperatingSystems(i)) IsNot Nothing Then
+                        OperatingSystems.SelectedValue = StoredOperatingSystems(i)
                         OperatingSystems.SelectedItem.Checked = True
                     End If
                 Next
 
-                DatabaseProperties = Row("DatabaseServerType").Split(New Char() {","c})
+                StoredDatabaseServerTypes = Row("DatabaseServerType").Split(New Char() {","c})
 
-                For i = 0 To DatabaseProperties.Count - 1
-                    If DatabaseServerType.FindItemByValue(DatabaseProperties(i)) IsNot Nothing Then
-                        DatabaseServerType.SelectedValue = DatabaseProperties(i)
+                For i = 0 To StoredDatabaseServerTypes.Count - 1
+                    If DatabaseServerType.FindItemByValue(StoredDatabaseServerTypes(i)) IsNot Nothing Then
+                        DatabaseServerType.SelectedValue = StoredDatabaseServerTypes(i)
                         DatabaseServerType.SelectedItem.Checked = True
                     End If
                 Next
@@ -221,7 +221,7 @@ Partial Class hosts_editfolder
 
         Dim Counter As Integer = 0
         Dim DataTable As DataTable
-        Dim HostType As String = ""
+        Dim PreviousOperatingSystem As String = ""
 
         OperatingSystems.Items.Clear()
 
@@ -233,7 +233,7 @@ Partial Class hosts_editfolder
         Else
             For Each Row As DataRow In DataTable.Rows
 
-                If HostType <> Row("OperatingSystem").ToString Then
+                If PreviousOperatingSystem <> Row("OperatingSystem").ToString Then
                     Dim RadItem As New RadComboBoxItem
                     RadItem.Text = Row("OperatingSystem").ToString
                     RadItem.Value = Row("OperatingSystem").ToString
@@ -241,7 +241,7 @@ Partial Class hosts_editfolder
 
                     Counter = Counter + 1
                 End If
-                HostType = Row("OperatingSystem").ToString
+                PreviousOperatingSystem = Row("OperatingSystem").ToString
 
             Next
         End If
@@ -264,7 +264,7 @@ Partial Class hosts_editfolder
 
 
     Protected Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
-        Dim Selected As String = ""
+        Dim SelectedOperatingSystems As String = ""
         Dim SelectedDatabaseServerTypes As String = ""
 
         ' With the filter off, the filter text is blanked and both lists stay "", so the stored
@@ -275,7 +275,7 @@ Partial Class hosts_editfolder
             HostTypes.SelectedItem.Text = ""
         Else
             For Each item In OperatingSystems.CheckedItems
-                Selected += item.Value + ","
+                SelectedOperatingSystems += item.Value + ","
             Next
 
             For Each item In DatabaseServerType.CheckedItems
@@ -284,7 +284,7 @@ Partial Class hosts_editfolder
         End If
 
         ' Removes the trailing comma, for example "A,B," becomes "A,B". No checked items gives "".
-        Selected = Selected.TrimEnd(",")
+        SelectedOperatingSystems = SelectedOperatingSystems.TrimEnd(",")
         SelectedDatabaseServerTypes = SelectedDatabaseServerTypes.TrimEnd(",")
 
         Passwordstate.Host.UpdateHostFolder(Session("FolderHostID"),
@@ -295,7 +295,7 @@ Partial Class hosts_editfolder
                                             HostNameMatch.Text,
                                             TagMatch.Text,
                                             HostTypes.SelectedItem.Text,
-                                            Selected,
+                                            SelectedOperatingSystems,
                                             SelectedDatabaseServerTypes,
                                             RadEditor1.Content)
 
@@ -328,8 +328,8 @@ Partial Class hosts_editfolder
         Else
             FolderHostIDScript = HttpUtility.JavaScriptStringEncode(FolderHostID, True)
         End If
-        Dim confirmValue As String = "FolderSaved(" & FolderHostIDScript & ", 'True');"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "CloseWindow", confirmValue, True)
+        Dim FolderSavedScript As String = "FolderSaved(" & FolderHostIDScript & ", 'True');"
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "CloseWindow", FolderSavedScript, True)
     End Sub
 
     ''' <summary>
